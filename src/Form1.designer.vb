@@ -1,0 +1,52 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents _B_SatCol As System.Windows.Forms.Button
+    Friend WithEvents _B_SelDtCol As System.Windows.Forms.Button
+    Friend WithEvents _B_SunCol As System.Windows.Forms.Button
+    Friend WithEvents _B_TextCol_Sub As System.Windows.Forms.Button
+    Friend WithEvents _B_TtlBakCol As System.Windows.Forms.Button
+    Friend WithEvents _B_TtlCol As System.Windows.Forms.Button
+    Friend WithEvents _Cal As OzCalendar.OzCalendar
+    Friend WithEvents _CbBx_HMax As System.Windows.Forms.ComboBox
+    Friend WithEvents _CbBx_Loc As System.Windows.Forms.ComboBox
+    Friend WithEvents _CbBx_StrPos As System.Windows.Forms.ComboBox
+    Friend WithEvents _CbBx_VMax As System.Windows.Forms.ComboBox
+    Friend WithEvents _ChkB_CellOutFit As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Data_Bold As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Date_Bold As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_DtShdw As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_EnbDrop As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_EnbDblClk As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_FrcRst_Sub As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Grid As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Hdr_Bold As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_HLine As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_HolTxt As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_MltSel As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_MovBtn As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_OutFit As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_OvrCol As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Prt As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_TT As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Title_Bold As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_VLine As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_JCal As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Mark_Bold As System.Windows.Forms.CheckBox
+    Friend WithEvents _ColDlg As System.Windows.Forms.ColorDialog
+    Friend WithEvents _DTP_Sub As System.Windows.Forms.DateTimePicker
+    Friend WithEvents _FntDlg As System.Windows.Forms.FontDialog
+    Friend WithEvents _L01 As System.Windows.Forms.Label
+    Friend WithEvents _L02 As System.Windows.Forms.Label
+    Friend WithEvents _L05 As System.Windows.Forms.Label
+    Friend WithEvents _L06 As System.Windows.Forms.Label
+    Friend WithEvents _L07 As System.Windows.Forms.Label
+    Friend WithEvents _L08 As System.Windows.Forms.Label
+    Friend WithEvents _L09 As System.Windows.Forms.Label
+    Friend WithEvents _L10 As System.Windows.Forms.Label
+    Friend WithEvents _L11 As System.Windows.Forms.Label
+    Friend WithEvents _L12 As System.Windows.Forms.Label
+    Friend WithEvents _L13 As System.Windows.Forms.Label
+    Friend WithEvents _L14 As System.Windows.Forms.Label
+    Friend WithEvents _L15 As System.Windows.Forms.Label
+End Class
