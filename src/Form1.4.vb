@@ -440,6 +440,7 @@ Partial Public Class Form1
 
     Private Sub _ChkB_Grid_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _ChkB_Grid.CheckedChanged
         Try
+            _Cal.GridEnabled = _ChkB_Grid.Checked
         Catch ex As Exception
             _LogOut(ex)
         End Try

@@ -88,11 +88,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    ''' <summary>
-    ''' This handler does not run on _TB_Head.Leave, so a typed header family name is applied only
-    ''' when the size field is left, the bold box changes, or the font dialog is used.
-    ''' </summary>
-    Private Sub _HeaderFont_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles _TB_Head_Size.Leave, _ChkB_Hdr_Bold.CheckedChanged
+    Private Sub _HeaderFont_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles _TB_Head.Leave, _TB_Head_Size.Leave, _ChkB_Hdr_Bold.CheckedChanged
         Try
             If _Inz = False Then Exit Sub
             If _ChkB_Hdr_Bold.Checked = True Then
