@@ -42,7 +42,7 @@ Public Class OzCalendar
     Private _Hovering As Boolean
     Private _Tip As New ToolTip
 
-    Private _StartYM As Integer = Today.Year * 100 + Today.Month
+    Private _StartYM As Integer = ToYM(Today)
     Private _MaxRows As Integer = 1
     Private _MaxColumns As Integer = 1
     Private _MaxCals As Integer = 1
@@ -202,6 +202,11 @@ Public Class OzCalendar
         Return Math.Min(_MaxCals, _MaxRows * _MaxColumns)
     End Function
 
+    ' yyyyMM of a date's month
+    Private Shared Function ToYM(ByVal d As Date) As Integer
+        Return d.Year * 100 + d.Month
+    End Function
+
     Private Function MonthStart(ByVal index As Integer) As Date
         Return New Date(_StartYM \ 100, _StartYM Mod 100, 1).AddMonths(index)
     End Function
@@ -286,7 +291,7 @@ Public Class OzCalendar
             If value.Date = _ActiveDate Then Exit Property
             _ActiveDate = value.Date
             Invalidate()
-            RaiseEvent ActiveDateChanged(Me, New OzCalendarEventArgs(_ActiveDate.Year * 100 + _ActiveDate.Month, Nothing))
+            RaiseEvent ActiveDateChanged(Me, New OzCalendarEventArgs(ToYM(_ActiveDate), Nothing))
         End Set
     End Property
 
@@ -854,7 +859,7 @@ Public Class OzCalendar
         Dim BackImg As Image = Nothing
         If _BackImages.TryGetValue(index, BackImg) Then
             DrawImage(g, BackImg, Pnl, _BackImageOuterFit)
-            Alpha = _Opacity * 255 \ 100
+            Alpha = OpacityAlpha()
         End If
 
         Dim Ttl As Rectangle = TitleRect(Pnl)
@@ -920,7 +925,7 @@ Public Class OzCalendar
             DrawImage(g, Data.Image, rct, _CellImageOuterFit)
         Else
             DrawImage(g, Data.Image, rct, _CellImageOuterFit)
-            Fill(g, Fade(Back, _Opacity * 255 \ 100), rct)
+            Fill(g, Fade(Back, OpacityAlpha()), rct)
         End If
 
         ' First line: left mark, number, right mark
@@ -980,11 +985,13 @@ Public Class OzCalendar
         Dim i As Integer
         Using Pn As New Pen(_SeparatorColor)
             For i = 1 To 6
-                Dim Rct As Rectangle = CellRect(pnl, i, i)
-                If Vertical Then g.DrawLine(Pn, Rct.X, Top.Y, Rct.X, pnl.Bottom - 1)
-                If Horizontal AndAlso i < 6 Then g.DrawLine(Pn, pnl.X, Rct.Y, pnl.Right - 1, Rct.Y)
+                Dim X As Integer = CellRect(pnl, 0, i).X
+                If Vertical Then g.DrawLine(Pn, X, Top.Y, X, pnl.Bottom - 1)
             Next
-            If Horizontal Then g.DrawLine(Pn, pnl.X, Top.Y, pnl.Right - 1, Top.Y)
+            For i = 0 To 5
+                Dim Y As Integer = CellRect(pnl, i, 0).Y
+                If Horizontal Then g.DrawLine(Pn, pnl.X, Y, pnl.Right - 1, Y)
+            Next
         End Using
     End Sub
 
@@ -1009,6 +1016,11 @@ Public Class OzCalendar
             g.FillRectangle(Br, rct)
         End Using
     End Sub
+
+    ' Opacity as an alpha value
+    Private Function OpacityAlpha() As Integer
+        Return _Opacity * 255 \ 100
+    End Function
 
     Private Shared Function Fade(ByVal col As Color, ByVal alpha As Integer) As Color
         Return Color.FromArgb(col.A * alpha \ 255, col)
@@ -1099,8 +1111,7 @@ Public Class OzCalendar
                 If ButtonRect(PanelRect(Index), False).Contains(e.Location) Then Move = -1
                 If ButtonRect(PanelRect(Index), True).Contains(e.Location) Then Move = 1
                 If Move <> 0 Then
-                    Dim Ym As Date = MonthStart(Move)
-                    StartYM = Ym.Year * 100 + Ym.Month
+                    StartYM = ToYM(MonthStart(Move))
                     Exit Sub
                 End If
             End If
@@ -1167,8 +1178,7 @@ Public Class OzCalendar
                 RaiseEvent CellDropFile(Me, New OzCellEventArgs(D, File, Nothing))
             ElseIf Index >= 0 Then
                 SetBackImage(Index, File)
-                Dim Ym As Date = MonthStart(Index)
-                RaiseEvent DropBackImageFile(Me, New OzCalendarEventArgs(Ym.Year * 100 + Ym.Month, File))
+                RaiseEvent DropBackImageFile(Me, New OzCalendarEventArgs(ToYM(MonthStart(Index)), File))
             End If
         Catch ex As Exception
             Debug.WriteLine(ex.ToString)
