@@ -1,7 +1,8 @@
 #!/bin/bash
-# Builds and starts the tester window on $DISPLAY, or under Xvfb where none is set.
+# Installs what is missing, builds and starts the tester window on $DISPLAY, or under Xvfb where none is set.
 set -e
 cd "$(dirname "$0")"
+bash install.sh
 dotnet build src/test.vbproj -v q -nologo
 lpstat -d 2>/dev/null | grep -q "destination:" || bash stubs/printer.sh
 export FONTCONFIG_FILE="$PWD/stubs/fonts.conf"

@@ -2,14 +2,7 @@
 # Installs what is missing, builds, and runs all tests under Xvfb with the stand-ins of stubs/.
 set -e
 cd "$(dirname "$0")"
-missing=""
-for p in mono-complete xvfb fonts-ipafont-gothic; do
-  dpkg -s "$p" >/dev/null 2>&1 || missing="$missing $p"
-done
-if [ -n "$missing" ]; then
-  apt-get update -qq
-  DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $missing >/dev/null
-fi
+bash install.sh
 bash stubs/printer.sh
 dotnet build tests/tests.vbproj -v q -nologo
 packages=$(dotnet nuget locals global-packages --list | sed 's/^[^:]*: *//')
