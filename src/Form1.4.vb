@@ -190,12 +190,13 @@ Partial Public Class Form1
 
             ' The bitmap matches the control's current size, so the picture is as large as the
             ' calendar on screen.
-            Dim Ws As New Bitmap(_Cal.Width, _Cal.Height)
-            Dim Rct As New Rectangle(0, 0, _Cal.Width, _Cal.Height)
+            Using Ws As New Bitmap(_Cal.Width, _Cal.Height)
+                Dim Rct As New Rectangle(0, 0, _Cal.Width, _Cal.Height)
 
-            _Cal.DrawToBitmap(Ws, Rct)
-            ' Always written as JPEG, whatever extension the user typed in the dialog.
-            Ws.Save(_SavFileDlg.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+                _Cal.DrawToBitmap(Ws, Rct)
+                ' Always written as JPEG, whatever extension the user typed in the dialog.
+                Ws.Save(_SavFileDlg.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
 
         Catch ex As Exception
             _LogOut(ex)
@@ -536,10 +537,10 @@ Partial Public Class Form1
         Try
 
             ' Changing Checked on another box here raises that box's own CheckedChanged, but only
-            ' when its state actually changes. The clearing also runs when this box is being
-            ' unchecked.
+            ' when its state actually changes. The grid is cleared also when this box is being
+            ' unchecked; the other line box only when this one is checked, so that it can take over.
             _ChkB_Grid.Checked = False
-            _ChkB_HLine.Checked = False
+            If _ChkB_VLine.Checked Then _ChkB_HLine.Checked = False
             _Cal.VerticalLineOnly = _ChkB_VLine.Checked
 
         Catch ex As Exception
@@ -552,8 +553,8 @@ Partial Public Class Form1
         Try
 
             ' Changing Checked on another box here raises that box's own CheckedChanged, but only
-            ' when its state actually changes.
-            _ChkB_VLine.Checked = False
+            ' when its state actually changes. The other line box is cleared only when this one is checked.
+            If _ChkB_HLine.Checked Then _ChkB_VLine.Checked = False
             _ChkB_Grid.Checked = False
             _Cal.HorizontalLineOnly = _ChkB_HLine.Checked
         Catch ex As Exception

@@ -74,12 +74,20 @@ Public Class DisplayTests
     End Sub
 
     <Test>
-    Public Sub GridSwitch_DrawsTheCellBorders()
+    Public Sub GridAndLineSwitches_DrawTheCellBorders_OneLineModeAtATime()
         ShowMonth("2021/11")
         Dim Rct As Rectangle = CellOf(#11/11/2021#)
         Assert.AreEqual(Color.White.ToArgb, Shot().GetPixel(Rct.X, Rct.Bottom - 5).ToArgb)
         _F._ChkB_Grid.Checked = True
         Assert.AreEqual(_Cal.SeparatorColor.ToArgb, Shot().GetPixel(Rct.X, Rct.Bottom - 5).ToArgb)
+        ' 垂直線 then 水平線: the second takes over from the first
+        _F._ChkB_VLine.Checked = True
+        _F._ChkB_HLine.Checked = True
+        Assert.IsFalse(_F._ChkB_VLine.Checked Or _F._ChkB_Grid.Checked Or _Cal.VerticalLineOnly)
+        Assert.IsTrue(_F._ChkB_HLine.Checked And _Cal.HorizontalLineOnly)
+        _F._ChkB_VLine.Checked = True
+        Assert.IsTrue(_F._ChkB_VLine.Checked And _Cal.VerticalLineOnly)
+        Assert.IsFalse(_F._ChkB_HLine.Checked Or _Cal.HorizontalLineOnly)
     End Sub
 
     <Test>
