@@ -155,15 +155,20 @@ Public Class MouseTests
     Public Sub CtrlP_PrintsTheCalendarToAPdf_WhilePrintIsOn()
         Dim Folder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         IO.Directory.CreateDirectory(Folder)
-        Dim Before As Integer = IO.Directory.GetFiles(Folder, "*.pdf").Length
+        ' cups-pdf names a file after its job number, which starts over when cups is set up anew
+        Dim Start As Date = Now.AddSeconds(-1)
         Assert.IsTrue(_F._ChkB_Prt.Checked)
         Raise(_Cal, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.P))
         Dim Until As Date = Now.AddSeconds(60)
-        While IO.Directory.GetFiles(Folder, "*.pdf").Length = Before AndAlso Now < Until
+        While Written(Folder, Start) = 0 AndAlso Now < Until
             Threading.Thread.Sleep(500)
         End While
-        Assert.Greater(IO.Directory.GetFiles(Folder, "*.pdf").Length, Before)
+        Assert.Greater(Written(Folder, Start), 0)
     End Sub
+
+    Private Function Written(ByVal Folder As String, ByVal Since As Date) As Integer
+        Return IO.Directory.GetFiles(Folder, "*.pdf").Count(Function(F) IO.File.GetLastWriteTime(F) >= Since)
+    End Function
 
     <Test>
     Public Sub CtrlP_DoesNothingWhilePrintIsOff()
