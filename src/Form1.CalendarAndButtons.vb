@@ -327,7 +327,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub _B_LMrkBakCol_Sub_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _B_LMarkBakCol_Sub.Click
+    Private Sub _B_LMarkBakCol_Sub_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _B_LMarkBakCol_Sub.Click
         Try
             _ColDlg.Color = _B_LMarkBakCol_Sub.BackColor
             If _ColDlg.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
@@ -341,21 +341,21 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub _B_LMrfForCol_SDub_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _B_LMarkForCol_SDub.Click
+    Private Sub _B_LMarkForCol_Sub_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _B_LMarkForCol_Sub.Click
         Try
-            _ColDlg.Color = _B_LMarkForCol_SDub.BackColor
+            _ColDlg.Color = _B_LMarkForCol_Sub.BackColor
             If _ColDlg.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
                 Exit Sub
             End If
 
-            _B_LMarkForCol_SDub.BackColor = _ColDlg.Color
-            _Cal.SetLeftMarkForeColor(_DTP_Sub.Value, _B_LMarkForCol_SDub.BackColor)
+            _B_LMarkForCol_Sub.BackColor = _ColDlg.Color
+            _Cal.SetLeftMarkForeColor(_DTP_Sub.Value, _B_LMarkForCol_Sub.BackColor)
         Catch ex As Exception
             _LogOut(ex)
         End Try
     End Sub
 
-    Private Sub _B_RMrkBakCol_Sub_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _B_RMarkBakCol_Sub.Click
+    Private Sub _B_RMarkBakCol_Sub_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _B_RMarkBakCol_Sub.Click
         Try
             _ColDlg.Color = _B_RMarkBakCol_Sub.BackColor
             If _ColDlg.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
@@ -370,7 +370,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub _B_RMrkForCol_Sub_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _B_RMarkForCol_Sub.Click
+    Private Sub _B_RMarkForCol_Sub_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _B_RMarkForCol_Sub.Click
         Try
             _ColDlg.Color = _B_RMarkForCol_Sub.BackColor
             If _ColDlg.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then

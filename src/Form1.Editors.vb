@@ -34,7 +34,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub _TB_MNum_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles _TB_MaxNum.Leave
+    Private Sub _TB_MaxNum_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles _TB_MaxNum.Leave
         Try
             ' A non-numeric or out-of-range entry throws and is logged, and MaxCals keeps its
             ' value.
@@ -101,7 +101,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub _RemarkFont_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles _TB_Mark.Leave, _TB_Mark_Size.Leave, _ChkB_Mark_Bold.CheckedChanged
+    Private Sub _MarkFont_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles _TB_Mark.Leave, _TB_Mark_Size.Leave, _ChkB_Mark_Bold.CheckedChanged
         Try
             If _Inz = False Then Exit Sub
             If _ChkB_Mark_Bold.Checked = True Then
@@ -241,7 +241,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub _TB_LMrk_Sub_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _TB_LMark_Sub.DoubleClick
+    Private Sub _TB_LMark_Sub_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _TB_LMark_Sub.DoubleClick
         Try
             _Cal.SetLeftMark(_DTP_Sub.Value, _TB_LMark_Sub.Text)
         Catch ex As Exception
@@ -249,7 +249,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub _TB_RMrk_Sub_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _TB_RMark_Sub.DoubleClick
+    Private Sub _TB_RMark_Sub_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _TB_RMark_Sub.DoubleClick
         Try
             _Cal.SetRightMark(_DTP_Sub.Value, _TB_RMark_Sub.Text)
         Catch ex As Exception

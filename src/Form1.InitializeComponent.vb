@@ -17,7 +17,7 @@ Partial Public Class Form1
         Me._B_InvNrmCol = New System.Windows.Forms.Button
         Me._B_InvSatCol = New System.Windows.Forms.Button
         Me._B_InvSunCol = New System.Windows.Forms.Button
-        Me._B_LMarkForCol_SDub = New System.Windows.Forms.Button
+        Me._B_LMarkForCol_Sub = New System.Windows.Forms.Button
         Me._B_LMarkBakCol_Sub = New System.Windows.Forms.Button
         Me._B_Out = New System.Windows.Forms.Button
         Me._B_RMarkBakCol_Sub = New System.Windows.Forms.Button
@@ -274,16 +274,16 @@ Partial Public Class Form1
         Me._B_InvSunCol.Text = "無効日曜"
         Me._TT.SetToolTip(Me._B_InvSunCol, "ｸﾘｯｸでｶﾗｰﾀﾞｲｱﾛｸﾞ")
         '
-        '_B_LMarkForCol_SDub
+        '_B_LMarkForCol_Sub
         '
-        Me._B_LMarkForCol_SDub.BackColor = System.Drawing.Color.White
-        Me._B_LMarkForCol_SDub.Location = New System.Drawing.Point(52, 299)
-        Me._B_LMarkForCol_SDub.Margin = New System.Windows.Forms.Padding(0)
-        Me._B_LMarkForCol_SDub.Name = "_B_LMarkForCol_SDub"
-        Me._B_LMarkForCol_SDub.Size = New System.Drawing.Size(79, 20)
-        Me._B_LMarkForCol_SDub.TabIndex = 16
-        Me._B_LMarkForCol_SDub.Text = "左ﾏｰｶｰ前景"
-        Me._B_LMarkForCol_SDub.UseVisualStyleBackColor = False
+        Me._B_LMarkForCol_Sub.BackColor = System.Drawing.Color.White
+        Me._B_LMarkForCol_Sub.Location = New System.Drawing.Point(52, 299)
+        Me._B_LMarkForCol_Sub.Margin = New System.Windows.Forms.Padding(0)
+        Me._B_LMarkForCol_Sub.Name = "_B_LMarkForCol_Sub"
+        Me._B_LMarkForCol_Sub.Size = New System.Drawing.Size(79, 20)
+        Me._B_LMarkForCol_Sub.TabIndex = 16
+        Me._B_LMarkForCol_Sub.Text = "左ﾏｰｶｰ前景"
+        Me._B_LMarkForCol_Sub.UseVisualStyleBackColor = False
         '
         '_B_LMarkBakCol_Sub
         '
@@ -1363,7 +1363,7 @@ Partial Public Class Form1
         Me._TP_Cell.Controls.Add(Me._B_CellBakCol_Sub)
         Me._TP_Cell.Controls.Add(Me._B_TextCol_Sub)
         Me._TP_Cell.Controls.Add(Me._B_LMarkBakCol_Sub)
-        Me._TP_Cell.Controls.Add(Me._B_LMarkForCol_SDub)
+        Me._TP_Cell.Controls.Add(Me._B_LMarkForCol_Sub)
         Me._TP_Cell.Controls.Add(Me._B_RMarkBakCol_Sub)
         Me._TP_Cell.Controls.Add(Me._B_RMarkForCol_Sub)
         Me._TP_Cell.Controls.Add(Me._B_DtBakCol_Sub)

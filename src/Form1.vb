@@ -60,7 +60,7 @@ Partial Public Class Form1
     Friend WithEvents _B_InvNrmCol As System.Windows.Forms.Button
     Friend WithEvents _B_InvSatCol As System.Windows.Forms.Button
     Friend WithEvents _B_InvSunCol As System.Windows.Forms.Button
-    Friend WithEvents _B_LMarkForCol_SDub As System.Windows.Forms.Button
+    Friend WithEvents _B_LMarkForCol_Sub As System.Windows.Forms.Button
     Friend WithEvents _B_LMarkBakCol_Sub As System.Windows.Forms.Button
     Friend WithEvents _B_Out As System.Windows.Forms.Button
     Friend WithEvents _B_RMarkBakCol_Sub As System.Windows.Forms.Button
