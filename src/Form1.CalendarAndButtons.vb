@@ -7,12 +7,11 @@ Partial Public Class Form1
 
             ' Enum.GetNames returns the names ordered by underlying value, so the list runs top
             ' row, middle row, bottom row.
-            Dim TextBox4Array() As String = System.Enum.GetNames(GetType(System.Drawing.ContentAlignment))
+            Dim AlignNames() As String = System.Enum.GetNames(GetType(System.Drawing.ContentAlignment))
 
             Dim i As Integer
-            For i = 0 To TextBox4Array.Length - 1
-                Dim Ws$ = CType(TextBox4Array.GetValue(i), String)
-                _CbBx_StrPos.Items.Add(Ws)
+            For i = 0 To AlignNames.Length - 1
+                _CbBx_StrPos.Items.Add(AlignNames(i))
             Next
 
             ' StartYM is yyyyMM packed into one integer as year * 100 + month, so month 9 always
@@ -117,14 +116,12 @@ Partial Public Class Form1
 
     Private Sub _Cal_CellMultiClick(ByVal sender As Object, ByVal e As OzCalendar.OzCellEventArgs) Handles _Cal.CellMultiClick
         Try
-            Dim Ws As Date
             ' Cleared on every multi-click, so the list shows only the latest selection. It stays
             ' empty when no dates are given.
             _LB_Data_Sub.Items.Clear()
             Dim i As Integer
             For i = 0 To e.CellDates.Length - 1
-                Ws = e.CellDates(i)
-                _LB_Data_Sub.Items.Add(Ws.ToString)
+                _LB_Data_Sub.Items.Add(e.CellDates(i).ToString)
             Next
         Catch ex As Exception
             _LogOut(ex)
@@ -210,26 +207,23 @@ Partial Public Class Form1
     _B_SatCol.Click, _B_SelDtCol.Click, _B_SunCol.Click, _B_TtlBakCol.Click, _
     _B_TtlCol.Click, _B_DtShdwCol.Click, _B_CellBakCol.Click
         Try
-            Dim Rw As Button
-            Dim Hsh As String
+            Dim Btn As Button = CType(sender, Button)
 
             ' The dialog opens on the button's current colour. Each button's BackColor is the only
             ' record of the colour chosen for it.
-            _ColDlg.Color = (CType(sender, System.Windows.Forms.Button)).BackColor
+            _ColDlg.Color = Btn.BackColor
             If _ColDlg.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
                 Exit Sub
             End If
 
-            Rw = CType(sender, System.Windows.Forms.Button)
-            Hsh = Rw.Name
             ' The button is recoloured before the calendar property is set. If the setter throws,
             ' the button and the calendar disagree.
-            Rw.BackColor = _ColDlg.Color
+            Btn.BackColor = _ColDlg.Color
 
             ' Dispatches on the button's Name string. Renaming a button in the designer without
             ' updating its Case silently stops applying that colour, although the button itself
             ' still changes colour.
-            Select Case Hsh
+            Select Case Btn.Name
 
                 Case "_B_TtlBakCol"
                     _Cal.TitleBackColor = _B_TtlBakCol.BackColor
@@ -662,10 +656,9 @@ Partial Public Class Form1
     Private Sub _TB_Opa_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles _TB_Opa.Leave
 
         Try
-            ' Math.Round rounds halves to even, so 80.5 gives 80 and 81.5 gives 82. Truncate after
-            ' Round changes nothing. Non-numeric text throws and is logged, and Opacity keeps its
-            ' old value. No range is enforced here.
-            _Cal.Opacity = CType(Math.Truncate(Math.Round(CType(_TB_Opa.Text, Single))), Integer)
+            ' Math.Round rounds halves to even, so 80.5 gives 80 and 81.5 gives 82. Non-numeric
+            ' text throws and is logged, and Opacity keeps its old value. No range is enforced here.
+            _Cal.Opacity = CType(Math.Round(CType(_TB_Opa.Text, Single)), Integer)
         Catch ex As Exception
             _LogOut(ex)
         End Try

@@ -48,8 +48,7 @@ Partial Public Class Form1
         Try
             ' SetForeImage is called only when the field is empty or names an existing file. Any
             ' other path leaves the cell image unchanged.
-            If _TB_SelImg_Sub.Text <> "" AndAlso File.Exists(_TB_SelImg_Sub.Text) = False Then
-            Else
+            If _TB_SelImg_Sub.Text = "" OrElse File.Exists(_TB_SelImg_Sub.Text) Then
                 _Cal.SetForeImage(_DTP_Sub.Value, _TB_SelImg_Sub.Text)
             End If
         Catch ex As Exception
@@ -362,11 +361,9 @@ Partial Public Class Form1
 #Region "プロパティ値をエディタに表示"
     Private Sub GetSts()
         Try
-            Dim iSts As Integer
-            iSts = _Cal.StartYM
             ' In a numeric format "/" is a literal, so the last two digits follow the slash, e.g.
             ' 12345 shows as "0123/45".
-            _TB_YM.Text = iSts.ToString("0000/00")
+            _TB_YM.Text = _Cal.StartYM.ToString("0000/00")
             ' Font names and sizes are filled before the bold check boxes are set, so any
             ' CheckedChanged handler that runs reads the current names and sizes.
             _TB_Title.Text = _Cal.TitleFont.FontFamily.Name
